@@ -287,7 +287,7 @@ Module basMail
                                             Replace(strPopSubjectData(intWWCount), "'", "''") & "','" & _
                                             Replace(strPopHeadData(intWWCount), "'", "''") & "') "
 
-                    If intDBType = 1 Then
+                    If intDBSelect = 1 Then
                         intwRet = Execute_Query(strwSave & strwValue, 0)
                     Else
                         intwRet = Execute_Query_Compact(strwSave & strwValue, 0)
@@ -364,6 +364,10 @@ Module basMail
         'ポート番号取得
         intWret = GetPrivateProfileString("POP", "PortNumber", "110", strwReadBuffer, strwReadBuffer.Capacity, strwFileName)
         intPOPPort = Int32.Parse(strwReadBuffer.ToString)
+
+        '保存件名取得
+        intWret = GetPrivateProfileString("POP", "SaveSubject", "", strwReadBuffer, strwReadBuffer.Capacity, strwFileName)
+        strPopSaveSubject = strwReadBuffer.ToString
 
         'ユーザ名取得
         intWret = GetPrivateProfileString("POP", "UserName", "", strwReadBuffer, strwReadBuffer.Capacity, strwFileName)
@@ -543,7 +547,7 @@ Module basMail
 
             MessageBox.Show("エラー：" & ex.Message, "メール送信エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
-            intwRet = basNetKyoutuu.Log_Write("送信エラー:" & ex.Message, strwTo & " 宛てに、件名：" & strwSubject)
+            intwRet = basLogWrite.Write_LogData("送信エラー:" & ex.Message, strwTo & " 宛てに、件名：" & strwSubject)
 
             WResult = 0
 
@@ -627,7 +631,7 @@ Module basMail
 
                     Cursor.Current = Cursors.Default
                     MessageBox.Show("エラー：" & ex.Message, "メール送信エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    intWRet = basNetKyoutuu.Log_Write("送信エラー:" & ex.Message, strSMTPTo & " 宛てに、件名：" & StrMailTitle)
+                    intWRet = basLogWrite.Write_LogData("送信エラー:" & ex.Message, strSMTPTo & " 宛てに、件名：" & StrMailTitle)
                     WResult = 0
 
                 End Try

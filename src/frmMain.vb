@@ -194,7 +194,7 @@ Public Class frmMain
                 Else
                     'ログのタイトル
                     'ログの内容
-                    intRet = basNetKyoutuu.Log_Write("メール送信", strAtesaki & " 宛てに、" & _
+                    intRet = basLogWrite.Write_LogData("メール送信", strAtesaki & " 宛てに、" & _
                                                       "件名：" & strMailTemplateSubject & " 本文：" & _
                                                       basMailTemplate.strNowTempData)
 
@@ -258,12 +258,13 @@ Public Class frmMain
             '設定ファイルの読込み
             intRet = Get_Sys()
             intRet = Get_Sys_SMTP()
+            intRet = Get_Sys_POP()
 
             'メール本文雛形ファイルの読込み
             intRet = Get_TemplateData()
 
             ' The manual menu is enabled only when manual.pdf exists beside the application.
-            Me.mnuHelpManual.Enabled = System.IO.File.Exists(basNetKyoutuu.Get_AppPath() & "\manual.pdf")
+            Me.mnuHelpManual.Enabled = System.IO.File.Exists(basNetKyoutuu.Get_AppPath2() & "\manual.pdf")
 
             '雛形の数まで、選択用コンボボックスに設定
             For i = 1 To 10

@@ -25,6 +25,7 @@ Public Class frmOptionSMTP
             Dim ret As Integer
             '■保存
             ret = Put_Sys_SMTP()
+            ret = Put_Sys_POP()
 
             Me.Close()
         End If
