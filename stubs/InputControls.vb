@@ -1,6 +1,7 @@
 ' Stand-in for the outside input controls (GarrolioTextBoxEx, GarrolioCombBoxEx, WakoTextBoxEx,
 ' WakoCombBoxEx) that the forms' designers create: a TextBox or ComboBox whose back colour is
-' OnBackColor while it has the focus and OutBackColor otherwise.
+' OnBackColor while it has the focus and OutBackColor otherwise. The text box gives its line
+' breaks as CRLF, as the callers expect (Mono's TextBox gives LF where the user pressed Enter).
 
 Namespace GarrolioTextBoxEx
     Public Class GarrolioTextBoxEx
@@ -8,6 +9,15 @@ Namespace GarrolioTextBoxEx
 
         Public Property OnBackColor As Color
         Public Property OutBackColor As Color
+
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = value
+            End Set
+        End Property
 
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             BackColor = OnBackColor
