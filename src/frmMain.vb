@@ -304,7 +304,7 @@ Public Class frmMain
         Dim strFilter As String
 
         strFilter = "ログファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*"
-        strLogFile1 = basNetKyoutuu.Get_FileName("", basNetKyoutuu.Get_AppPath2() & "\log", "", "ログファイルの指定")
+        strLogFile1 = basNetKyoutuu.Get_FileName("", basNetKyoutuu.Get_AppPath2() & "\log", strFilter, "ログファイルの指定")
 
         If strLogFile1.Length > 0 Then
             System.Diagnostics.Process.Start(strLogFile1)
