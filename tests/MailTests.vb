@@ -1,0 +1,103 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text.RegularExpressions
+
+Public Class MailTests
+
+    ''' <summary>
+    ''' A one-mail SMTP listener on 127.0.0.1 that keeps the recipients and the message.
+    ''' </summary>
+    Private Class SmtpListener
+        Public ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
+        Public ReadOnly Rcpt As New List(Of String)
+        Public Message As String = ""
+        Private objThread As Threading.Thread
+
+        Public Sub Start()
+            Listener.Start()
+            objThread = New Threading.Thread(AddressOf Serve) With {.IsBackground = True}
+            objThread.Start()
+        End Sub
+
+        Public Sub Wait()
+            objThread.Join(10000)
+            Listener.Stop()
+        End Sub
+
+        Private Sub Serve()
+            Using objClient As TcpClient = Listener.AcceptTcpClient(), objStream As NetworkStream = objClient.GetStream()
+                Dim objReader As New StreamReader(objStream, Encoding.ASCII)
+                Dim objWriter As New StreamWriter(objStream, Encoding.ASCII) With {.AutoFlush = True, .NewLine = vbCrLf}
+                objWriter.WriteLine("220 test")
+                Do
+                    Dim strLine As String = objReader.ReadLine()
+                    If strLine Is Nothing Then Exit Do
+                    If strLine.ToUpperInvariant.StartsWith("RCPT TO:") Then Rcpt.Add(strLine.Substring(8).Trim(" "c, "<"c, ">"c))
+                    If strLine.ToUpperInvariant = "DATA" Then
+                        objWriter.WriteLine("354 go")
+                        Dim sb As New StringBuilder
+                        strLine = objReader.ReadLine()
+                        Do Until strLine = "."
+                            sb.Append(strLine).Append(vbCrLf)
+                            strLine = objReader.ReadLine()
+                        Loop
+                        Message = sb.ToString
+                        objWriter.WriteLine("250 ok")
+                    ElseIf strLine.ToUpperInvariant = "QUIT" Then
+                        objWriter.WriteLine("221 bye")
+                        Exit Do
+                    Else
+                        objWriter.WriteLine("250 ok")
+                    End If
+                Loop
+            End Using
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub A_merged_mail_reaches_to_cc_and_bcc_with_display_name_japanese_subject_and_signature()
+        Reset()
+        Dim objSmtp As New SmtpListener
+        objSmtp.Start()
+        strSMTPHost = "127.0.0.1"
+        intSMTPPort = CType(objSmtp.Listener.LocalEndpoint, IPEndPoint).Port
+        strSMTPUser = "user1"
+        strSMTPPass = "pass1"
+        Put_Sys_SMTP()
+        Get_Sys_SMTP()
+
+        Dim intRet As Integer = basMail.Send_Mail2("from@example.com", "taro@example.com", "cc@example.com", "bcc@example.com",
+                                                   "ご案内", "山田 様" & vbCrLf & "お知らせです。", "営業部", "--" & vbCrLf & "鈴木", {""})
+        objSmtp.Wait()
+
+        Assert.Equal(1, intRet)
+        Assert.Equal({"taro@example.com", "cc@example.com", "bcc@example.com"}, objSmtp.Rcpt.ToArray)
+        Dim strHead As String = objSmtp.Message.Substring(0, objSmtp.Message.IndexOf(vbCrLf & vbCrLf))
+        Dim strBody As String = objSmtp.Message.Substring(strHead.Length + 4)
+        Assert.Contains("To: taro@example.com", strHead)
+        Assert.Contains("Cc: cc@example.com", strHead)
+        Assert.DoesNotContain("bcc@example.com", strHead)
+        Assert.Contains("<from@example.com>", strHead)
+        Assert.Equal("営業部", DecodeWords(Regex.Match(strHead, "From: ""?([^""<]*)""? <").Groups(1).Value))
+        Assert.Equal("ご案内", DecodeWords(Regex.Match(strHead, "Subject: (.*)").Groups(1).Value.Trim))
+        Dim objJis As Encoding = Encoding.GetEncoding("iso-2022-jp")
+        Assert.Equal("山田 様" & vbCrLf & "お知らせです。" & vbCrLf & "--" & vbCrLf & "鈴木", objJis.GetString(Encoding.ASCII.GetBytes(strBody)).TrimEnd())
+    End Sub
+
+    ''' <summary>
+    ''' Decodes RFC 2047 encoded words ("B" and "Q"); plain text stays as it is.
+    ''' </summary>
+    Private Shared Function DecodeWords(ByVal strText As String) As String
+        Return Regex.Replace(strText, "=\?([^?]+)\?([BQ])\?([^?]+)\?=",
+            Function(m)
+                Dim bytData() As Byte
+                If m.Groups(2).Value.ToUpperInvariant = "B" Then
+                    bytData = Convert.FromBase64String(m.Groups(3).Value)
+                Else
+                    bytData = Encoding.GetEncoding(28591).GetBytes(Regex.Replace(m.Groups(3).Value.Replace("_", " "), "=([0-9A-F]{2})", Function(h) ChrW(Convert.ToInt32(h.Groups(1).Value, 16)).ToString))
+                End If
+                Return Encoding.GetEncoding(m.Groups(1).Value).GetString(bytData)
+            End Function, RegexOptions.IgnoreCase)
+    End Function
+
+End Class
