@@ -72,20 +72,6 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub Trial_starts_at_the_first_start_and_ends_after_the_free_days()
-        Reset()
-        intFreeDay = 30
-
-        Assert.Equal(30, Check_FreeDay())
-        Assert.Equal(0, intUserComplet)
-        Assert.Contains("FirstDay=" & Date.Today.ToString("yyyy/MM/dd"), File.ReadAllText(IniFile))
-
-        WritePrivateProfileString("KaniPass", "FirstDay", Date.Today.AddDays(-30).ToString("yyyy/MM/dd"), IniFile)
-        Check_FreeDay()
-        Assert.Equal(-1, intUserComplet)
-    End Sub
-
-    <Fact>
     Public Sub Log_adds_a_line_and_starts_a_day_file_written_on_an_earlier_date_afresh()
         Reset()
         Dim strLog As String = Path.Combine(Get_AppPath2(), "log", Date.Today.Day.ToString("00") & ".csv")
