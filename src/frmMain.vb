@@ -295,7 +295,7 @@ Public Class frmMain
 
 
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
-        System.Diagnostics.Process.Start(basNetKyoutuu.Get_AppPath2() & "\manual.pdf")
+        basShellOpen.Open_Document(basNetKyoutuu.Get_AppPath2() & "\manual.pdf")
     End Sub
 
     Private Sub mnuLogShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLogShow.Click
@@ -307,7 +307,7 @@ Public Class frmMain
         strLogFile1 = basNetKyoutuu.Get_FileName("", basNetKyoutuu.Get_AppPath2() & "\log", strFilter, "ログファイルの指定")
 
         If strLogFile1.Length > 0 Then
-            System.Diagnostics.Process.Start(strLogFile1)
+            basShellOpen.Open_Document(strLogFile1)
         End If
 
     End Sub
