@@ -535,7 +535,7 @@ Module basMail
         sc.Credentials = New Net.NetworkCredential(strSMTPUser, strSMTPPass)
 
         'SMTPサーバーに接続し、メールを送信する
-        sc.EnableSsl = False
+        sc.EnableSsl = True
         sc.Timeout = 100000
 
         Try
@@ -585,7 +585,6 @@ Module basMail
             SMTP.Credentials = New NetworkCredential(strSMTPUser, strSMTPPass)
             SMTP.EnableSsl = True
             SMTP.Timeout = 100000
-            SMTP.EnableSsl = False
 
             Using Msg As New Net.Mail.MailMessage
 

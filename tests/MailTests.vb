@@ -1,16 +1,22 @@
 Imports System.Net
+Imports System.Net.Security
 Imports System.Net.Sockets
+Imports System.Security.Cryptography.X509Certificates
 Imports System.Text.RegularExpressions
 
 Public Class MailTests
 
     ''' <summary>
-    ''' A one-mail SMTP listener on 127.0.0.1 that keeps the recipients and the message.
+    ''' A one-mail SMTP listener on 127.0.0.1 that offers STARTTLS and AUTH PLAIN and keeps the
+    ''' credentials (prefixed "TLS:" when they came after STARTTLS), the recipients and the message.
     ''' </summary>
     Private Class SmtpListener
         Public ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
+        Public ReadOnly Certificate As New X509Certificate2(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "localhost.pfx"), "")
         Public ReadOnly Rcpt As New List(Of String)
         Public Message As String = ""
+        Public Auth As String = ""
+        Private blnSecure As Boolean
         Private objThread As Threading.Thread
 
         Public Sub Start()
@@ -33,7 +39,21 @@ Public Class MailTests
                     Dim strLine As String = objReader.ReadLine()
                     If strLine Is Nothing Then Exit Do
                     If strLine.ToUpperInvariant.StartsWith("RCPT TO:") Then Rcpt.Add(strLine.Substring(8).Trim(" "c, "<"c, ">"c))
-                    If strLine.ToUpperInvariant = "DATA" Then
+                    If strLine.ToUpperInvariant.StartsWith("EHLO") Then
+                        objWriter.WriteLine("250-test")
+                        If Not blnSecure Then objWriter.WriteLine("250-STARTTLS")
+                        objWriter.WriteLine("250 AUTH PLAIN")
+                    ElseIf strLine.ToUpperInvariant = "STARTTLS" Then
+                        objWriter.WriteLine("220 go")
+                        Dim objSsl As New SslStream(objStream)
+                        objSsl.AuthenticateAsServer(Certificate, False, System.Security.Authentication.SslProtocols.Tls Or System.Security.Authentication.SslProtocols.Tls12, False)
+                        objReader = New StreamReader(objSsl, Encoding.ASCII)
+                        objWriter = New StreamWriter(objSsl, Encoding.ASCII) With {.AutoFlush = True, .NewLine = vbCrLf}
+                        blnSecure = True
+                    ElseIf strLine.StartsWith("AUTH PLAIN ") Then
+                        Auth = If(blnSecure, "TLS:", "") & Encoding.ASCII.GetString(Convert.FromBase64String(strLine.Substring(11)))
+                        objWriter.WriteLine("235 ok")
+                    ElseIf strLine.ToUpperInvariant = "DATA" Then
                         objWriter.WriteLine("354 go")
                         Dim sb As New StringBuilder
                         strLine = objReader.ReadLine()
@@ -65,12 +85,15 @@ Public Class MailTests
         strSMTPPass = "pass1"
         Put_Sys_SMTP()
         Get_Sys_SMTP()
+        ServicePointManager.ServerCertificateValidationCallback = Function(s, c, ch, e) c.GetCertHashString() = objSmtp.Certificate.GetCertHashString()
 
         Dim intRet As Integer = basMail.Send_Mail2("from@example.com", "taro@example.com", "cc@example.com", "bcc@example.com",
                                                    "ご案内", "山田 様" & vbCrLf & "お知らせです。", "営業部", "--" & vbCrLf & "鈴木", {""})
         objSmtp.Wait()
+        ServicePointManager.ServerCertificateValidationCallback = Nothing
 
         Assert.Equal(1, intRet)
+        Assert.Equal("TLS:" & vbNullChar & "user1" & vbNullChar & "pass1", objSmtp.Auth)
         Assert.Equal({"taro@example.com", "cc@example.com", "bcc@example.com"}, objSmtp.Rcpt.ToArray)
         Dim strHead As String = objSmtp.Message.Substring(0, objSmtp.Message.IndexOf(vbCrLf & vbCrLf))
         Dim strBody As String = objSmtp.Message.Substring(strHead.Length + 4)
