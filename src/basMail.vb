@@ -81,6 +81,11 @@ Module basMail
 
         Try
 
+            strPopSendDate(intWWCount) = ""
+            strPopFromData(intWWCount) = ""
+            strPopToData(intWWCount) = ""
+            strPopSubjectData(intWWCount) = ""
+
             '---------------------------
             ' 複数の終了デリミタ対策
             ' レコード内に、ピリオドしかない行は正しい終了デリミタではなく、
@@ -159,7 +164,7 @@ Module basMail
                     End While
                     Select Case strWTemp
                         Case "Date"
-                            strWLine = strWResult.Substring(0, strWLine.IndexOf("+")).Trim
+                            strWLine = strWResult.Substring(0, strWResult.LastIndexOf(":") + 3).Trim
                             strPopSendDate(intWWCount) = DateTime.Parse(strWLine).ToString
                         Case "From"
                             strPopFromData(intWWCount) = strWLine
@@ -239,10 +244,10 @@ Module basMail
                 Throw New Exception("LISTエラー:" & res)
             End If
 
-            res = StreamWriteAndRead(stm, "", cset)
             If Not res = "." Then
-                'レコード数取得
+                'レコード数取得（1行目は状態行）
                 r = New IO.StringReader(res)
+                r.ReadLine()
 
                 While True
 
@@ -684,9 +689,9 @@ Module basMail
         ' [CR][LF].[CR][LF]
         ' このため、終端までループ
         '---------------------------
-        If res.StartsWith("+") And req.ToUpper.StartsWith("RETR") Then
+        If res.StartsWith("+") And (req.ToUpper.StartsWith("RETR") Or req.ToUpper.StartsWith("LIST")) Then
             '終端を検出できていない場合、継続して受信する
-            Do While Not res.EndsWith("." & vbCrLf)
+            Do While Not res.EndsWith(vbCrLf & "." & vbCrLf)
                 buf = New Byte(1024 * 1024 - 1) {}
                 amount = stm.Read(buf, 0, buf.Length)
                 If 0 < amount Then

@@ -107,6 +107,57 @@ Public Class MailTests
         Assert.Equal("山田 様" & vbCrLf & "お知らせです。" & vbCrLf & "--" & vbCrLf & "鈴木", objJis.GetString(Encoding.ASCII.GetBytes(strBody)).TrimEnd())
     End Sub
 
+    <Fact>
+    Public Sub Pop_fetch_reads_replies_in_any_pieces_dates_in_any_zone_and_mails_without_a_subject()
+        Reset()
+        Dim objListener As New TcpListener(IPAddress.Loopback, 0)
+        Dim lstDele As New List(Of String)
+        objListener.Start()
+        Dim objThread As New Threading.Thread(
+            Sub()
+                Using objClient As TcpClient = objListener.AcceptTcpClient(), objStream As NetworkStream = objClient.GetStream()
+                    Dim objReader As New StreamReader(objStream, Encoding.ASCII)
+                    Dim Send As Action(Of String) = Sub(strText) objStream.Write(Encoding.ASCII.GetBytes(strText & vbCrLf), 0, strText.Length + 2)
+                    objStream.ReadTimeout = 5000
+                    Send("+OK ready")
+                    Try
+                        Do
+                            Dim strLine As String = objReader.ReadLine()
+                            If strLine Is Nothing Then Exit Do
+                            If strLine.StartsWith("LIST") Then
+                                Send("+OK 2 messages" & vbCrLf & "1 120" & vbCrLf & "2 60" & vbCrLf & ".")
+                            ElseIf strLine = "RETR 1" Then
+                                Send("+OK" & vbCrLf & "Date: Mon, 1 Jan 2024 10:00:00 -0500" & vbCrLf & "Subject: daily report" & vbCrLf & vbCrLf & "Sent as planned.")
+                                Threading.Thread.Sleep(500)
+                                Send("Details follow." & vbCrLf & ".")
+                            ElseIf strLine = "RETR 2" Then
+                                Send("+OK" & vbCrLf & "From: b@example.com" & vbCrLf & vbCrLf & "No subject." & vbCrLf & ".")
+                            Else
+                                If strLine.StartsWith("DELE ") Then lstDele.Add(strLine.Substring(5))
+                                Send("+OK")
+                                If strLine = "QUIT" Then Exit Do
+                            End If
+                        Loop
+                    Catch ex As IOException
+                    End Try
+                End Using
+            End Sub) With {.IsBackground = True}
+        objThread.Start()
+        strPOPHost = "127.0.0.1"
+        intPOPPort = CType(objListener.LocalEndpoint, IPEndPoint).Port
+        strPopSaveSubject = "report"
+
+        Dim intCount As Integer = Get_Mail()
+        objThread.Join(10000)
+        objListener.Stop()
+
+        Assert.Equal(2, intCount)
+        Assert.Equal(New Date(2024, 1, 1, 10, 0, 0).ToString, strPopSendDate(1))
+        Assert.EndsWith("Sent as planned." & vbCrLf & "Details follow." & vbCrLf & "." & vbCrLf, strPopBodyData(1))
+        Assert.Equal("", strPopSubjectData(2))
+        Assert.Equal({"2"}, lstDele.ToArray)
+    End Sub
+
     ''' <summary>
     ''' Decodes RFC 2047 encoded words ("B" and "Q"); plain text stays as it is.
     ''' </summary>
