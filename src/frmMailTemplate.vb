@@ -7,11 +7,11 @@ Public Class frmMailTemplate
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim i As Integer
         Dim j As Integer
-        If cmbCode.Text.Length() = 0 Then
+        ' Only a listed pattern is saved; other typed text leaves the fields as they are.
+        If cmbCode.Text.Length() = 0 OrElse Not cmbCode.Items.Contains(cmbCode.Text) Then
             Exit Sub
         End If
         ' Skipping the four characters of "パターン" leaves the slot digits, so "パターン07" gives 7.
-        ' Typed text under six characters throws.
         j = Integer.Parse(cmbCode.Text.Substring(4, 2))
         strMailTempName(j) = txtPaturn.Text()
         strMailTempSubject(j) = txtSubject.Text()
@@ -28,8 +28,8 @@ Public Class frmMailTemplate
     End Sub
     Private Sub cmdGet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGet.Click
         Dim i As Integer
-        ' An empty selection leaves the fields unchanged.
-        If cmbCode.Text.Length() = 0 Then
+        ' An empty selection or text that is not a listed pattern leaves the fields unchanged.
+        If cmbCode.Text.Length() = 0 OrElse Not cmbCode.Items.Contains(cmbCode.Text) Then
             Exit Sub
         End If
         '呼出し

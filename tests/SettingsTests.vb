@@ -69,6 +69,18 @@ Public Class SettingsTests
         Assert.Equal("お知らせ", strMailTempSubject(3))
         Assert.Equal("％２ 様" & vbCrLf & "番号：％１", strMailTempHonbun(3))
         Assert.Equal("", strMailTempName(4))
+
+        Using objForm As New frmMailTemplate
+            objForm.Show()
+            objForm.cmbCode.Text = "ご案内"
+            objForm.txtSubject.Text = "変更"
+            objForm.cmdSave.PerformClick()
+            objForm.cmdGet.PerformClick()
+            Assert.Equal("変更", objForm.txtSubject.Text)
+            objForm.cmbCode.Text = "パターン03"
+            objForm.cmdGet.PerformClick()
+            Assert.Equal("お知らせ", objForm.txtSubject.Text)
+        End Using
     End Sub
 
     <Fact>
