@@ -9,7 +9,7 @@ Public Class frmOptionSMTP
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         '■入力チェック　全部のテキストが入っていること
-        If txtSMTPServer.Text.Length = 0 OrElse txtSMTPUser.Text.Length = 0 OrElse txtSMTPPass.Text.Length = 0 OrElse Not Is_Numeric(txtSMTPPort.Text) OrElse Not Is_Numeric(txtSMTPInterval.Text) Then
+        If txtSMTPServer.Text.Length = 0 OrElse txtSMTPUser.Text.Length = 0 OrElse txtSMTPPass.Text.Length = 0 OrElse Not Is_Numeric(txtSMTPPort.Text) OrElse Not Is_Numeric(txtSMTPInterval.Text) OrElse Not Is_Numeric(txtPOPPort.Text) Then
             ' The form stays open and no setting changes, so the user can complete the entries.
             MessageBox.Show("全項目の指定が必要です。", "指定エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else

@@ -35,6 +35,10 @@ Public Class SettingsTests
             objForm.txtSMTPUser.Text = "user1"
             objForm.txtSMTPPass.Text = "pass1"
             objForm.txtSMTPInterval.Text = "5"
+            objForm.txtPOPPort.Text = ""
+            CloseNextMessageBox()
+            objForm.cmdSave.PerformClick()
+            Assert.Equal("", strSMTPHost)
             objForm.txtPOPPort.Text = "995"
             objForm.txtSubject.Text = "受信保存"
             objForm.cmdSave.PerformClick()
