@@ -62,17 +62,17 @@ Public Module basDataGridView
             Dim myFile As String = Get_AppPath2() & "\" & My.Application.Info.AssemblyName & "_" & objDgv.Parent.Name & "_" & objDgv.Name & ".xml"
             ' A missing file returns 0 and leaves the grid's current layout as it is.
             If System.IO.File.Exists(myFile) = False Then Exit Function
-            Dim objSr As New StreamReader(myFile, Encoding.Default)
-            Dim objXs As New XmlSerializer(GetType(ColWidths))
-            Dim objCW As New ColWidths
-            objCW = CType(objXs.Deserialize(objSr), ColWidths)
-            ' The arrays are read by column position. A file with fewer entries than columns
-            ' throws after earlier columns were already changed.
-            For intCnt As Integer = 0 To objDgv.Columns.Count - 1
-                objDgv.Columns(intCnt).Width = objCW.Widths(intCnt)
-                objDgv.Columns(intCnt).DisplayIndex = objCW.DisplayIndex(intCnt)
-            Next
-            If objSr Is Nothing = False Then objSr.Close()
+            Using objSr As New StreamReader(myFile, Encoding.Default)
+                Dim objXs As New XmlSerializer(GetType(ColWidths))
+                Dim objCW As New ColWidths
+                objCW = CType(objXs.Deserialize(objSr), ColWidths)
+                ' The arrays are read by column position. A file with fewer entries than columns
+                ' throws after earlier columns were already changed.
+                For intCnt As Integer = 0 To objDgv.Columns.Count - 1
+                    objDgv.Columns(intCnt).Width = objCW.Widths(intCnt)
+                    objDgv.Columns(intCnt).DisplayIndex = objCW.DisplayIndex(intCnt)
+                Next
+            End Using
         Catch ex As Exception
             ' Any read, parse or index error becomes -1. No exception reaches the caller.
             intRtn = -1

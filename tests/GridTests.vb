@@ -52,6 +52,10 @@ Public Class GridTests
         Assert.Equal(0, SetColInfo(objDgv))
         Assert.Equal({150, 230}, {objDgv.Columns(0).Width, objDgv.Columns(2).Width})
         Assert.Equal({0, 1, 2}, {objDgv.Columns(0).DisplayIndex, objDgv.Columns(1).DisplayIndex, objDgv.Columns(2).DisplayIndex})
+
+        objDgv.Columns.Add("c4", "備考")
+        Assert.Equal(-1, SetColInfo(objDgv))
+        Assert.Equal(0, SaveColInfo(objDgv))
     End Sub
 
     <Fact>
