@@ -185,6 +185,7 @@ Module basMail
 
         Catch ex As Exception
 
+            Write_LogData("Decode_MailData", ex.Message)
             Decode_MailData = -1
 
         End Try
@@ -334,6 +335,8 @@ Module basMail
 
             Get_Mail = 0
         End Try
+
+        If tcp IsNot Nothing Then tcp.Close()
 
         blnPopRead = False
 
@@ -537,7 +540,7 @@ Module basMail
         'メールを送信するSMTPサーバーを指定する
         sc.Host = strwSMTP
         sc.Port = intwPort
-        sc.Credentials = New Net.NetworkCredential(strSMTPUser, strSMTPPass)
+        sc.Credentials = New Net.NetworkCredential(strwID, strwPass)
 
         'SMTPサーバーに接続し、メールを送信する
         sc.EnableSsl = True
@@ -560,6 +563,7 @@ Module basMail
 
         'リソースを解放する
         oMS.Dispose()
+        sc.Dispose()
 
         Send_Mail = WResult
 
@@ -641,6 +645,8 @@ Module basMail
                 End Try
 
             End Using
+
+            SMTP.Dispose()
 
         Catch ex As Exception
 

@@ -38,6 +38,7 @@ Partial Public Class frmAbout2
             Dim ic As System.Drawing.Icon
             ic = System.Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
             Me.LogoPictureBox.Image = ic.ToBitmap
+            ic.Dispose()
         End If
         ' The walk starts about ten seconds after the box opens.
         Timer1.Enabled = True
