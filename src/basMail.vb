@@ -569,13 +569,13 @@ Module basMail
 
     End Function
 
-    Public Function Send_Mail2(ByVal strStmpFrom As String, _
+    Public Function Send_Mail2(ByVal strSMTPFrom As String, _
                               ByVal strSMTPTo As String, _
                               ByVal strSMTPCc As String, _
                               ByVal strSMTPBcc As String, _
-                              ByVal StrMailTitle As String, _
+                              ByVal strMailTitle As String, _
                               ByVal strMailText As String, _
-                              ByVal strStmpFromDisp As String, _
+                              ByVal strSMTPFromDisp As String, _
                               ByVal strMailSig As String, _
                               ByVal strMailAttach() As String) As Integer
 
@@ -597,10 +597,10 @@ Module basMail
 
             Using Msg As New Net.Mail.MailMessage
 
-                If strStmpFromDisp.Length = 0 Then
-                    Msg.From = New Net.Mail.MailAddress(strStmpFrom)
+                If strSMTPFromDisp.Length = 0 Then
+                    Msg.From = New Net.Mail.MailAddress(strSMTPFrom)
                 Else
-                    Msg.From = New Net.Mail.MailAddress(strStmpFrom, strStmpFromDisp)
+                    Msg.From = New Net.Mail.MailAddress(strSMTPFrom, strSMTPFromDisp)
                 End If
 
                 Msg.To.Add(New Net.Mail.MailAddress(strSMTPTo))
@@ -613,17 +613,17 @@ Module basMail
                     Msg.Bcc.Add(New Net.Mail.MailAddress(strSMTPBcc))
                 End If
 
-                Msg.Subject = ConvertBase64Subject(System.Text.Encoding.GetEncoding("csISO2022JP"), StrMailTitle)
+                Msg.Subject = ConvertBase64Subject(System.Text.Encoding.GetEncoding("csISO2022JP"), strMailTitle)
                 Msg.BodyEncoding = System.Text.Encoding.GetEncoding("csISO2022JP")
                 Msg.Body = strMailText & vbCrLf & strMailSig
 
                 If strMailAttach.Length > 1 Then
 
-                    Dim aTCHMENT As Net.Mail.Attachment
+                    Dim objAttachment As Net.Mail.Attachment
 
                     For intWWCount = 1 To strMailAttach.Length - 1
-                        aTCHMENT = New Net.Mail.Attachment(strMailAttach(intWWCount))
-                        Msg.Attachments.Add(aTCHMENT)
+                        objAttachment = New Net.Mail.Attachment(strMailAttach(intWWCount))
+                        Msg.Attachments.Add(objAttachment)
                     Next
 
                 End If
@@ -639,7 +639,7 @@ Module basMail
 
                     Cursor.Current = Cursors.Default
                     MessageBox.Show("エラー：" & ex.Message, "メール送信エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    intWRet = basLogWrite.Write_LogData("送信エラー:" & ex.Message, strSMTPTo & " 宛てに、件名：" & StrMailTitle)
+                    intWRet = basLogWrite.Write_LogData("送信エラー:" & ex.Message, strSMTPTo & " 宛てに、件名：" & strMailTitle)
                     WResult = 0
 
                 End Try
