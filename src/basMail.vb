@@ -97,10 +97,10 @@ Module basMail
             '---------------------------
             ' ヘッダーと本文を分離
             '---------------------------
-            Dim mRegg As New Text.RegularExpressions.Regex("^(?<header>.*?)\r\n\r\n(?<body>.*)$", Text.RegularExpressions.RegexOptions.Singleline)
+            Dim oRegex As New Text.RegularExpressions.Regex("^(?<header>.*?)\r\n\r\n(?<body>.*)$", Text.RegularExpressions.RegexOptions.Singleline)
             Dim oMatch As Text.RegularExpressions.Match
 
-            oMatch = mRegg.Match(strWResultHead)
+            oMatch = oRegex.Match(strWResultHead)
             strWDecodeHead = oMatch.Groups("header").Value  'ヘッダー
             strWDecodeHead = Text.RegularExpressions.Regex.Replace(strWDecodeHead, "\r\n\s+", " ")
             strWResultBody = oMatch.Groups("body").Value  '本文
@@ -115,7 +115,7 @@ Module basMail
             Dim strWCharset As String
             Dim strWEncoding As String
             Dim strWEncodedText As String
-            Dim mReg As Text.RegularExpressions.Match
+            Dim oWordMatch As Text.RegularExpressions.Match
             Dim bytWBin() As Byte
             Dim chrWBin() As Char
 
@@ -132,32 +132,32 @@ Module basMail
                     strWEncoding = strWResult
 
                     While strWEncoding <> ""
-                        mRegg = New System.Text.RegularExpressions.Regex( _
+                        oRegex = New System.Text.RegularExpressions.Regex( _
                             "^(?<preascii>.*?)" & _
                             "(?:=\?(?<charset>.+?)\?(?<encoding>.+?)\?(?<encodedtext>.+?)\?=)+" & _
                             "(?<postascii>.*?)$")
-                        mReg = mRegg.Match(strWEncoding)
+                        oWordMatch = oRegex.Match(strWEncoding)
 
-                        If mReg.Groups("charset").Value = "" OrElse mReg.Groups("encoding").Value = "" OrElse mReg.Groups("encodedtext").Value = "" Then
+                        If oWordMatch.Groups("charset").Value = "" OrElse oWordMatch.Groups("encoding").Value = "" OrElse oWordMatch.Groups("encodedtext").Value = "" Then
                             strWLine &= strWEncoding
                             strWEncoding = ""
                         Else
 
-                            strWLine &= mReg.Groups("preascii").Value
+                            strWLine &= oWordMatch.Groups("preascii").Value
 
-                            If mReg.Groups("encoding").Value = "B" Then
-                                strWCharset = mReg.Groups("charset").Value
-                                chrWBin = mReg.Groups("encodedtext").Value.ToCharArray
+                            If oWordMatch.Groups("encoding").Value = "B" Then
+                                strWCharset = oWordMatch.Groups("charset").Value
+                                chrWBin = oWordMatch.Groups("encodedtext").Value.ToCharArray
                                 bytWBin = Convert.FromBase64CharArray(chrWBin, 0, chrWBin.Length)
-                                strWEncodedText = Text.Encoding.GetEncoding(mReg.Groups("charset").Value).GetString(bytWBin)
+                                strWEncodedText = Text.Encoding.GetEncoding(oWordMatch.Groups("charset").Value).GetString(bytWBin)
 
                                 strWLine &= strWEncodedText
                             Else
-                                strWLine &= "=?" & mReg.Groups("charset").Value & "?" & _
-                                            mReg.Groups("encoding").Value & "?" & _
-                                            mReg.Groups("encodedtext").Value & "?="
+                                strWLine &= "=?" & oWordMatch.Groups("charset").Value & "?" & _
+                                            oWordMatch.Groups("encoding").Value & "?" & _
+                                            oWordMatch.Groups("encodedtext").Value & "?="
                             End If
-                            strWEncoding = mReg.Groups("postascii").Value
+                            strWEncoding = oWordMatch.Groups("postascii").Value
 
                         End If
 
@@ -205,7 +205,7 @@ Module basMail
 
         Dim intWMailKazu As Integer = 0
         Dim intWWCount As Integer = 0
-        Dim streams(500) As String
+        Dim strMailNumber(500) As String
 
         Dim intWWPos As Integer
 
@@ -255,9 +255,9 @@ Module basMail
                     Dim s As String = r.ReadLine()
                     If s = "." Then Exit While
                     intWWPos = s.IndexOf(" "c)
-                    If intWWPos > 0 AndAlso intWMailKazu < streams.GetUpperBound(0) Then
+                    If intWWPos > 0 AndAlso intWMailKazu < strMailNumber.GetUpperBound(0) Then
                         intWMailKazu += 1
-                        streams(intWMailKazu) = s.Substring(0, intWWPos)
+                        strMailNumber(intWMailKazu) = s.Substring(0, intWWPos)
                     End If
 
                 End While
