@@ -19,7 +19,7 @@ Module basVBString
     Public Function WAKO_LenB(ByVal stTarget As String) As Integer
         Dim byTarget() As Byte
         Dim cEncoding As System.Text.Encoding
-        Dim stRet As Integer
+        Dim iRet As Integer
 
         'Encodingを作成する
         cEncoding = System.Text.Encoding.GetEncoding("Shift_JIS")
@@ -27,8 +27,8 @@ Module basVBString
         byTarget = cEncoding.GetBytes(stTarget)
 
         ' "aあ" gives 3: full-width characters take two bytes, ASCII one.
-        stRet = byTarget.Length
-        WAKO_LenB = stRet
+        iRet = byTarget.Length
+        WAKO_LenB = iRet
         Exit Function
     End Function
 
