@@ -45,10 +45,9 @@ Module basCSV2Mail
         strMailBCC = sbuf.ToString
 
         wRet = GetPrivateProfileString("Option", "Sign", "", sbuf, sbuf.Capacity, iniFN)
-        Dim ss As String = sbuf.ToString
         ' INI values hold one line only, so line breaks in the signature are stored as this token
         ' and turned back into CRLF here. Put_Sys writes the same token.
-        strSign = ss.Replace("￥ｎ", vbCrLf)
+        strSign = sbuf.ToString.Replace("￥ｎ", vbCrLf)
 
         Return ret
     End Function
@@ -72,8 +71,7 @@ Module basCSV2Mail
         wRet = WritePrivateProfileString("Option", "MailCC", strMailCC, iniFN)
         wRet = WritePrivateProfileString("Option", "MailBCC", strMailBCC, iniFN)
         ' strSign must not be Nothing here, so Get_Sys should run first.
-        Dim ss As String = strSign.Replace(vbCrLf, "￥ｎ")
-        wRet = WritePrivateProfileString("Option", "Sign", ss, iniFN)
+        wRet = WritePrivateProfileString("Option", "Sign", strSign.Replace(vbCrLf, "￥ｎ"), iniFN)
 
         Return ret
     End Function
