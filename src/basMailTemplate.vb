@@ -26,7 +26,6 @@ Module basMailTemplate
         Dim strDir As String
         Dim strINFOFileName As String
         Dim intI As Integer
-        Dim strwHonbun As String
 
         sb.Capacity = 2048
 
@@ -47,9 +46,8 @@ Module basMailTemplate
             strMailTempSubject(intI) = sb.ToString
             'テンプレート名
             ret = basNetKyoutuu.GetPrivateProfileString("Option", "MailTempHonbun" & intI.ToString, "", sb, sb.Capacity, strINFOFileName)
-            strwHonbun = sb.ToString
             ' INI values hold one line, so line breaks are stored as "￥ｎ" and restored here.
-            strMailTempHonbun(intI) = strwHonbun.Replace("￥ｎ", vbCrLf)
+            strMailTempHonbun(intI) = sb.ToString.Replace("￥ｎ", vbCrLf)
         Next
         '
     End Function
@@ -91,7 +89,7 @@ Module basMailTemplate
         Dim strTWData As String
         ' Commas always split, with no quote handling, and Split always yields at least one
         ' element, so an empty row gives one empty field.
-        strData = strwData.Split(CChar(","))
+        strData = strwData.Split(","c)
         If strData.Length > 0 Then
             intWCount = strData.Length
             Insert_Data = strWBase
@@ -114,7 +112,6 @@ Module basMailTemplate
         Dim ret As Integer
         Dim strDir As String
         Dim strINFOFileName As String
-        Dim strwHonbun As String
 
         Put_TemplateData = 0
         sb.Capacity = 256
@@ -131,8 +128,7 @@ Module basMailTemplate
         'テンプレート名2=
         ret = basNetKyoutuu.WritePrivateProfileString("Option", "MailTempSubject" & intWCode.ToString, strMailTempSubject(intWCode), strINFOFileName)
         'テンプレート名
-        strwHonbun = strMailTempHonbun(intWCode).Replace(vbCrLf, "￥ｎ")
-        ret = basNetKyoutuu.WritePrivateProfileString("Option", "MailTempHonbun" & intWCode.ToString, strwHonbun, strINFOFileName)
+        ret = basNetKyoutuu.WritePrivateProfileString("Option", "MailTempHonbun" & intWCode.ToString, strMailTempHonbun(intWCode).Replace(vbCrLf, "￥ｎ"), strINFOFileName)
 
     End Function
 
