@@ -64,8 +64,7 @@ Public Module basDataGridView
             If System.IO.File.Exists(myFile) = False Then Exit Function
             Using objSr As New StreamReader(myFile, Encoding.Default)
                 Dim objXs As New XmlSerializer(GetType(ColWidths))
-                Dim objCW As New ColWidths
-                objCW = CType(objXs.Deserialize(objSr), ColWidths)
+                Dim objCW As ColWidths = CType(objXs.Deserialize(objSr), ColWidths)
                 ' The arrays are read by column position. A file with fewer entries than columns
                 ' throws after earlier columns were already changed.
                 For intCnt As Integer = 0 To objDgv.Columns.Count - 1
