@@ -32,7 +32,7 @@ Partial Class frmOption
         Me.txtMailFrom = New WakoTextBoxEx.WakoTextBoxEx
         Me.Label11 = New System.Windows.Forms.Label
         Me.cmdSave = New System.Windows.Forms.Button
-        Me.cmdCalcel = New System.Windows.Forms.Button
+        Me.cmdCancel = New System.Windows.Forms.Button
         Me.txtMailFromDisp = New WakoTextBoxEx.WakoTextBoxEx
         Me.Label2 = New System.Windows.Forms.Label
         Me.GroupBox1.SuspendLayout()
@@ -147,14 +147,14 @@ Partial Class frmOption
         Me.cmdSave.Text = "保存(&S)"
         Me.cmdSave.UseVisualStyleBackColor = True
         '
-        'cmdCalcel
+        'cmdCancel
         '
-        Me.cmdCalcel.Location = New System.Drawing.Point(639, 70)
-        Me.cmdCalcel.Name = "cmdCalcel"
-        Me.cmdCalcel.Size = New System.Drawing.Size(113, 41)
-        Me.cmdCalcel.TabIndex = 2
-        Me.cmdCalcel.Text = "キャンセル"
-        Me.cmdCalcel.UseVisualStyleBackColor = True
+        Me.cmdCancel.Location = New System.Drawing.Point(639, 70)
+        Me.cmdCancel.Name = "cmdCancel"
+        Me.cmdCancel.Size = New System.Drawing.Size(113, 41)
+        Me.cmdCancel.TabIndex = 2
+        Me.cmdCancel.Text = "キャンセル"
+        Me.cmdCancel.UseVisualStyleBackColor = True
         '
         'txtMailFromDisp
         '
@@ -181,7 +181,7 @@ Partial Class frmOption
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(764, 318)
-        Me.Controls.Add(Me.cmdCalcel)
+        Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdSave)
         Me.Controls.Add(Me.GroupBox1)
         Me.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -205,7 +205,7 @@ Partial Class frmOption
     Friend WithEvents txtMailFrom As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents cmdSave As System.Windows.Forms.Button
-    Friend WithEvents cmdCalcel As System.Windows.Forms.Button
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
     Friend WithEvents txtMailFromDisp As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents Label2 As System.Windows.Forms.Label
 End Class

@@ -1,6 +1,6 @@
 Public Class frmOption
 
-    Private Sub cmdCalcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalcel.Click
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.Close()
     End Sub
 
