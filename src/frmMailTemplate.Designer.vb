@@ -29,7 +29,7 @@ Partial Class frmMailTemplate
         Me.txtSubject = New WakoTextBoxEx.WakoTextBoxEx()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cmbCode = New WakoCombBoxEx.WakoComboBoxEx()
-        Me.txtPaturn = New WakoTextBoxEx.WakoTextBoxEx()
+        Me.txtPattern = New WakoTextBoxEx.WakoTextBoxEx()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cmdGet = New System.Windows.Forms.Button()
         Me.cmdClose = New System.Windows.Forms.Button()
@@ -52,7 +52,7 @@ Partial Class frmMailTemplate
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.cmdSave)
-        Me.GroupBox2.Controls.Add(Me.txtPaturn)
+        Me.GroupBox2.Controls.Add(Me.txtPattern)
         Me.GroupBox2.Controls.Add(Me.Label3)
         Me.GroupBox2.Controls.Add(Me.Label2)
         Me.GroupBox2.Controls.Add(Me.txtSubject)
@@ -115,15 +115,15 @@ Partial Class frmMailTemplate
         Me.cmbCode.Size = New System.Drawing.Size(136, 23)
         Me.cmbCode.TabIndex = 0
         '
-        'txtPaturn
+        'txtPattern
         '
-        Me.txtPaturn.ImeMode = System.Windows.Forms.ImeMode.[On]
-        Me.txtPaturn.Location = New System.Drawing.Point(88, 30)
-        Me.txtPaturn.Name = "txtPaturn"
-        Me.txtPaturn.OnBackColor = System.Drawing.Color.LemonChiffon
-        Me.txtPaturn.OutBackColor = System.Drawing.Color.White
-        Me.txtPaturn.Size = New System.Drawing.Size(539, 22)
-        Me.txtPaturn.TabIndex = 1
+        Me.txtPattern.ImeMode = System.Windows.Forms.ImeMode.[On]
+        Me.txtPattern.Location = New System.Drawing.Point(88, 30)
+        Me.txtPattern.Name = "txtPattern"
+        Me.txtPattern.OnBackColor = System.Drawing.Color.LemonChiffon
+        Me.txtPattern.OutBackColor = System.Drawing.Color.White
+        Me.txtPattern.Size = New System.Drawing.Size(539, 22)
+        Me.txtPattern.TabIndex = 1
         '
         'Label3
         '
@@ -188,7 +188,7 @@ Partial Class frmMailTemplate
     Friend WithEvents txtSubject As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtHonbun As WakoTextBoxEx.WakoTextBoxEx
-    Friend WithEvents txtPaturn As WakoTextBoxEx.WakoTextBoxEx
+    Friend WithEvents txtPattern As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmdGet As System.Windows.Forms.Button
     Friend WithEvents cmdClose As System.Windows.Forms.Button

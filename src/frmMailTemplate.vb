@@ -13,7 +13,7 @@ Public Class frmMailTemplate
         End If
         ' Skipping the four characters of "パターン" leaves the slot digits, so "パターン07" gives 7.
         j = Integer.Parse(cmbCode.Text.Substring(4, 2))
-        strMailTempName(j) = txtPaturn.Text()
+        strMailTempName(j) = txtPattern.Text()
         strMailTempSubject(j) = txtSubject.Text()
         strMailTempHonbun(j) = txtHonbun.Text()
         i = basMailTemplate.Put_TemplateData(j)
@@ -21,7 +21,7 @@ Public Class frmMailTemplate
         ' further edits.
         cmbCode.Text = ""
         txtHonbun.Text = ""
-        txtPaturn.Text = ""
+        txtPattern.Text = ""
         txtSubject.Text = ""
         '最後にフォーカスをCMBへ
         cmbCode.Focus()
@@ -35,7 +35,7 @@ Public Class frmMailTemplate
         '呼出し
         i = Integer.Parse(cmbCode.Text.Substring(4, 2))
         txtHonbun.Text = strMailTempHonbun(i)
-        txtPaturn.Text = strMailTempName(i)
+        txtPattern.Text = strMailTempName(i)
         txtSubject.Text = strMailTempSubject(i)
     End Sub
 
