@@ -79,7 +79,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub cmdsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
+    Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
         Dim strCC As String = ""
         Dim strBCC As String = ""
         Dim intMailCellNumber As Integer = 0
