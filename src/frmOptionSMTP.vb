@@ -32,8 +32,6 @@ Public Class frmOptionSMTP
     End Sub
 
     Private Sub frmOptionSMTP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strError As String = ""
-
         Me.Icon = frmMain.Icon
 
         ' Boxes start from the current settings, so saving without edits keeps them as they were.
